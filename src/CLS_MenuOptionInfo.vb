@@ -1,0 +1,5 @@
+Namespace LORVAVEX.MINETRA.CoreFoundation.Estuder.EntityObjects
+
+    Public Class CLS_MenuOptionInfo
+    End Class
+End Namespace

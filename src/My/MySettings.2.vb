@@ -1,4 +1,0 @@
-Namespace My
-    Partial Friend NotInheritable Class MySettings
-    End Class
-End Namespace
